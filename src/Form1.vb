@@ -433,7 +433,7 @@ Public Class Form1
         End If
 
         If Re >= (1 * 10 ^ 6) Then
-            MessageWindow.AppendText("損失水頭計算の適用Re数を超えました。" + vbCrLf + "(1×10^ <= Re < 1×10^6)" + vbCrLf + "流速か、穴径を小さく設定してください。" + vbCrLf)
+            MessageWindow.AppendText("損失水頭計算の適用Re数を超えました。" + vbCrLf + "(1×10^3 <= Re < 1×10^6)" + vbCrLf + "流速か、穴径を小さく設定してください。" + vbCrLf)
             anakei.BackColor = Color.Red
             velocity.BackColor = Color.Red
 
