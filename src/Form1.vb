@@ -248,6 +248,10 @@ Public Class Form1
                 If demo_state = "vector" Or demo_state = "mysite" Then
                     Headloss.Text = "約" + Format(head, "0.0e+00")
                 End If
+                ' No head loss formula covers Re from 10^6, so no value is shown there.
+                If 10 ^ 6 <= Re Then
+                    Headloss.Text = ""
+                End If
 
             End If
         End If
@@ -283,6 +287,7 @@ Public Class Form1
 
                 MessageWindow.AppendText("現在の設定、入力内容を保存しました。" + vbCrLf + vbCrLf)
             Catch
+                FileClose(1)
                 MessageWindow.AppendText(vbCrLf + "保存に失敗しました。" + vbCrLf)
             End Try
         End If
@@ -300,7 +305,7 @@ Public Class Form1
 
                 ' line_num is raised before storing, so content is filled from index 1 and the
                 ' first value sits at content(2). A file longer than 25 lines runs past
-                ' content(25) and ends in the Catch.
+                ' content(25) and ends in the Catch, which closes the file and stops the load.
                 Do Until EOF(1)
                     line_num = line_num + 1
                     content(line_num) = LineInput(1)
@@ -308,7 +313,9 @@ Public Class Form1
 
                 FileClose(1)
             Catch
+                FileClose(1)
                 MessageWindow.AppendText(vbCrLf + "read parameters file error" + vbCrLf)
+                Exit Sub
             End Try
 
             ' Each field has its own Try, so one missing or bad line leaves only that box

@@ -124,6 +124,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub Load_settings_fills_units_and_boxes_and_keeps_a_box_with_a_bad_value()
         Dim file_name = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".txt")
+        Dim long_name = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".txt")
         File.WriteAllLines(file_name, {"velocity", "1.74", "unit_velocity", "流速(m/sec)", "anakei", "abc", "Lchokusuiro", "1.55", "Tnaiheki", "53.5", "Tinlet", "51", "Toutlet", "52", "unit_heat_transfer", "(Kcal/(m^2・h・℃))", "unit_Q", "(Kcal/h)"})
         Using f = Open()
             Box(f, "anakei").Text = "8"
@@ -134,7 +135,17 @@ Public Class Form1Tests
             Next
             Assert.Equal({"1.74", "8", "1.55", "53.5", "51", "52"}, {"velocity", "anakei", "Lchokusuiro", "Tnaiheki", "Tinlet", "Toutlet"}.Select(Function(name) Box(f, name).Text))
             Assert.EndsWith("現在の設定、入力内容を取り込みました。" & vbCrLf & vbCrLf, Box(f, "MessageWindow").Text)
+
+            ' A file longer than 25 lines fails to load, and the next file still loads.
+            File.WriteAllLines(long_name, Enumerable.Repeat("1", 26))
+            AnswerFileDialog(long_name)
+            Press(f, "load_setting")
+            File.WriteAllLines(file_name, {"velocity", "2.5"})
+            AnswerFileDialog(file_name)
+            Press(f, "load_setting")
+            Assert.Equal("2.5", Box(f, "velocity").Text)
         End Using
         File.Delete(file_name)
+        File.Delete(long_name)
     End Sub
 End Class
